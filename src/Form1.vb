@@ -27,8 +27,9 @@ Public Class Form1
         ' The agent must listen on this port.
         Dim portno As Integer = 63000
 
+        Dim tc As TcpClient = Nothing
         Try
-            Dim tc As New TcpClient(clientIPAddress, portno) 'Connect Client
+            tc = New TcpClient(clientIPAddress, portno) 'Connect Client
             Dim ns As NetworkStream = tc.GetStream() 'Get Data stream
 
             Dim outstream As New StreamWriter(ns) 'Write data
@@ -68,6 +69,8 @@ Public Class Form1
         Catch ex As Exception
             ' Connection failures, such as a bad address, show the exception text.
             MsgBox(ex.Message)
+        Finally
+            If tc IsNot Nothing Then tc.Close()
         End Try
 
     End Sub
